@@ -232,14 +232,20 @@ Public Class Form1
         Dim treeNodes As List(Of VisionNode)
         Dim inFile As IO.StreamReader
         Dim outSerializer As XmlSerializer
-        Me.TreeView1.Nodes.Clear()
         inFile = New IO.StreamReader("c:\TreeNodes.xml")
         myNodes = New List(Of MyNode)
         outSerializer = New XmlSerializer(myNodes.GetType())
         ' Deserialize returns Object, which is cast to the list here. A file containing a DTD
-        ' throws XmlException, and no external resources are resolved.
-        myNodes = outSerializer.Deserialize(XmlReader.Create(inFile, New XmlReaderSettings() With {.DtdProcessing = DtdProcessing.Prohibit, .XmlResolver = Nothing}))
-        inFile.Close()
+        ' is refused, and no external resources are resolved.
+        Try
+            myNodes = outSerializer.Deserialize(XmlReader.Create(inFile, New XmlReaderSettings() With {.DtdProcessing = DtdProcessing.Prohibit, .XmlResolver = Nothing}))
+        Catch ex As InvalidOperationException
+            MsgBox(ex.Message)
+            Exit Sub
+        Finally
+            inFile.Close()
+        End Try
+        Me.TreeView1.Nodes.Clear()
         treeNodes = BuildTreeNodes(myNodes)
         Me.TreeView1.Nodes.AddRange(treeNodes.ToArray)
         Me.TreeView1.ExpandAll()
@@ -247,9 +253,9 @@ Public Class Form1
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
-        ' All three fields are required. TextBox4 and TextBox5 are converted to Integer by the
-        ' constructor.
-        If Me.TextBox3.Text = "" Or Me.TextBox4.Text = "" Or Me.TextBox5.Text = "" Then
+        ' All three fields are required, and TextBox4 and TextBox5 must be numbers because the
+        ' constructor converts them to Integer.
+        If Me.TextBox3.Text = "" Or Not IsNumeric(Me.TextBox4.Text) Or Not IsNumeric(Me.TextBox5.Text) Then
             MessageBox.Show("Please Complete All Fields", "Add Node", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
@@ -286,11 +292,11 @@ Public Class Form1
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
 
         ' GetNodeCount(True) counts nodes at every depth, so zero means the tree is empty.
-        If Me.TreeView1.GetNodeCount(True) = 0 Then
+        If Me.TreeView1.GetNodeCount(True) = 0 Or Me.TreeView1.SelectedNode Is Nothing Then
             Exit Sub
         End If
 
-        If Me.TextBox3.Text = "" Or Me.TextBox4.Text = "" Or Me.TextBox5.Text = "" Then
+        If Me.TextBox3.Text = "" Or Not IsNumeric(Me.TextBox4.Text) Or Not IsNumeric(Me.TextBox5.Text) Then
             MessageBox.Show("Please Complete All Fields", "Add Node", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
@@ -342,7 +348,7 @@ Public Class Form1
 
         If CheckBox1.Checked = True Then
 
-            If Me.TextBox1.Text = "" Then
+            If Not IsNumeric(Me.TextBox1.Text) Then
                 MessageBox.Show("Please enter a number of points", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             ElseIf Me.TextBox1.Text - objcost < 0 Then
@@ -511,14 +517,20 @@ Public Class Form1
             Dim treeNodes As List(Of VisionNode)
             Dim inFile As IO.StreamReader
             Dim outSerializer As XmlSerializer
-            ' The tree is cleared before the file is read, so if the read fails the tree is left
-            ' empty.
-            Me.TreeView1.Nodes.Clear()
+            ' The tree is cleared only once the file has been read, so a file that is not a skill
+            ' tree leaves the tree as it was.
             inFile = New IO.StreamReader(OpenFD.FileName)
             myNodes = New List(Of MyNode)
             outSerializer = New XmlSerializer(myNodes.GetType())
-            myNodes = outSerializer.Deserialize(XmlReader.Create(inFile, New XmlReaderSettings() With {.DtdProcessing = DtdProcessing.Prohibit, .XmlResolver = Nothing}))
-            inFile.Close()
+            Try
+                myNodes = outSerializer.Deserialize(XmlReader.Create(inFile, New XmlReaderSettings() With {.DtdProcessing = DtdProcessing.Prohibit, .XmlResolver = Nothing}))
+            Catch ex As InvalidOperationException
+                MsgBox(ex.Message)
+                Exit Sub
+            Finally
+                inFile.Close()
+            End Try
+            Me.TreeView1.Nodes.Clear()
             treeNodes = BuildTreeNodes(myNodes)
             Me.TreeView1.Nodes.AddRange(treeNodes.ToArray)
             Me.TreeView1.ExpandAll()
@@ -559,7 +571,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        If Me.TreeView1.GetNodeCount(True) = 0 Then
+        If Me.TreeView1.GetNodeCount(True) = 0 Or Me.TreeView1.SelectedNode Is Nothing Then
             Exit Sub
         End If
 
@@ -589,7 +601,7 @@ Public Class Form1
             Exit Sub
         End If
 
-        If Me.TextBox3.Text = "" Or Me.TextBox4.Text = "" Or Me.TextBox5.Text = "" Then
+        If objtreeview Is Nothing Or Me.TextBox3.Text = "" Or Not IsNumeric(Me.TextBox4.Text) Or Not IsNumeric(Me.TextBox5.Text) Then
             MessageBox.Show("Select a Skill to edit", "Edit Node", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
@@ -786,7 +798,7 @@ Public Class Form1
         objTopNode = Me.TreeView1.TopNode
         objTreeView = Me.TreeView1.SelectedNode
 
-        If Me.TreeView1.SelectedNode Is Nothing Then
+        If Me.TreeView1.SelectedNode Is Nothing Or Not IsNumeric(Me.TextBox4.Text) Or Not IsNumeric(Me.TextBox5.Text) Then
             Exit Sub
         End If
 
@@ -798,8 +810,8 @@ Public Class Form1
 
         If objTreeView.Nodes.Count = 0 Then
 
-            ' The text boxes are converted to Integer here, so text that is not numeric throws
-            ' InvalidCastException.
+            ' The text boxes are converted to Integer here. Text that is not numeric was turned
+            ' away above.
             objTreeView.SetUserLevel(Me.TextBox4.Text)
             objTreeView.SetActualLevel(Me.TextBox5.Text)
             CalcTree(objTreeView)

@@ -67,6 +67,12 @@ Public Class Form1Tests
     <Fact>
     Sub BuildsEditsAndDeletesSkills()
         Dim root = Add(Nothing, "Fighting", "10", "0")
+        Fill("Sword", "5", "3")
+        form.Button6.PerformClick()
+        form.Button5.PerformClick()
+        Assert.Equal({"Select a Skill to edit"}, Answer(Sub() form.Button1.PerformClick()))
+        Assert.Equal({"Fighting - 10 / 0"}, Texts(form.TreeView1.Nodes))
+
         Dim sword = Add(root, "Sword", "5", "3")
         Assert.Equal("Sword - 5 / 3", sword.Text)
         Assert.Same(root, sword.Parent)
@@ -116,6 +122,8 @@ Public Class Form1Tests
         form.CheckBox1.Checked = True
         Pick(skill)
 
+        Assert.Equal({"Please enter a number of points"}, Answer(Sub() form.Button7.PerformClick()))
+        form.TextBox1.Text = "ten"
         Assert.Equal({"Please enter a number of points"}, Answer(Sub() form.Button7.PerformClick()))
         form.TextBox1.Text = "10"
         form.Button7.PerformClick()
@@ -227,9 +235,16 @@ Public Class Form1Tests
     Sub AsksForEveryField()
         Fill("Root", "", "0")
         Assert.Equal({"Please Complete All Fields"}, Answer(Sub() form.Button3.PerformClick()))
-        Dim root = Add(Nothing, "Root", "10", "0")
+        Fill("Root", "ten", "0")
+        Assert.Equal({"Please Complete All Fields"}, Answer(Sub() form.Button3.PerformClick()))
+        Pick(Add(Nothing, "Root", "10", "0"))
         Fill("Child", "10", "")
         Assert.Equal({"Please Complete All Fields"}, Answer(Sub() form.Button6.PerformClick()))
+        Fill("Child", "10", "one")
+        Assert.Equal({"Please Complete All Fields"}, Answer(Sub() form.Button6.PerformClick()))
+        Fill("Root", "x", "1")
+        Assert.Equal({"Select a Skill to edit"}, Answer(Sub() form.Button1.PerformClick()))
+        form.Button20.PerformClick()
         Assert.Equal({"Root - 10 / 0"}, Texts(form.TreeView1.Nodes))
     End Sub
 
