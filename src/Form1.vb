@@ -90,8 +90,8 @@ Public Class Form1
             Me.Text = SkillName & " - " & UserLevel & " / " & ActualLevel
         End Function
 
-        Function SkillPlusX(ByVal val1 As Integer)
-            ActualLevel = ActualLevel + val1
+        Function SkillPlusX(ByVal levels As Integer)
+            ActualLevel = ActualLevel + levels
             Me.Text = SkillName & " - " & UserLevel & " / " & ActualLevel
         End Function
 
@@ -104,18 +104,18 @@ Public Class Form1
             Me.Text = SkillName & " - " & UserLevel & " / " & ActualLevel
         End Function
 
-        Function SetActualLevel(ByVal val1 As Integer)
-            ActualLevel = val1
+        Function SetActualLevel(ByVal alevel As Integer)
+            ActualLevel = alevel
             Me.Text = SkillName & " - " & UserLevel & " / " & ActualLevel
         End Function
 
-        Function SetSkillName(ByVal val1 As String)
-            SkillName = val1
+        Function SetSkillName(ByVal skill As String)
+            SkillName = skill
             Me.Text = SkillName & " - " & UserLevel & " / " & ActualLevel
         End Function
 
-        Function SetUserLevel(ByVal val1 As Integer)
-            UserLevel = val1
+        Function SetUserLevel(ByVal ulevel As Integer)
+            UserLevel = ulevel
             Me.Text = SkillName & " - " & UserLevel & " / " & ActualLevel
         End Function
 
