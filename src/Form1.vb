@@ -313,7 +313,7 @@ Public Class Form1
 
         Dim node As TreeNode
         Dim objcost As Object
-        Dim objTreeView As VisionNode
+        Dim objNode As VisionNode
         Dim objTopNode As VisionNode
         Dim intlevel As Object
         Dim objSelectedNode As VisionNode = Me.TreeView1.SelectedNode
@@ -339,7 +339,7 @@ Public Class Form1
         End Select
 
         objTopNode = Me.TreeView1.TopNode
-        objTreeView = Me.TreeView1.SelectedNode
+        objNode = Me.TreeView1.SelectedNode
 
         If Me.TreeView1.GetNodeCount(True) = 0 Then
             MessageBox.Show("There are no skills", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -354,13 +354,13 @@ Public Class Form1
             ElseIf Me.TextBox1.Text - objcost < 0 Then
                 MessageBox.Show("Not enough points", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-            ElseIf objTreeView.UserLevel - objTreeView.ActualLevel > 0 And objTreeView.Nodes.Count = 0 Then
+            ElseIf objNode.UserLevel - objNode.ActualLevel > 0 And objNode.Nodes.Count = 0 Then
 
 
                 ' CalcTree runs after the increment so that every ancestor's average includes the
                 ' new value.
-                objTreeView.SkillPlusOne()
-                CalcTree(objTreeView)
+                objNode.SkillPlusOne()
+                CalcTree(objNode)
                 Me.TextBox1.Text = Me.TextBox1.Text - objcost
 
             ' The points pool is locked once points have been spent. Button9 unlocks it again.
@@ -370,7 +370,7 @@ Public Class Form1
                 ' number, which relies on Form1_Load having set it to 0.
                 Me.TextBox6.Text = (Me.TextBox6.Text + objcost)
 
-            ElseIf objTreeView.UserLevel - objTreeView.ActualLevel > 0 And objTreeView.Nodes.Count > 0 Then
+            ElseIf objNode.UserLevel - objNode.ActualLevel > 0 And objNode.Nodes.Count > 0 Then
                 ' A group raise lifts every descendant but is charged once, at the selected node's
                 ' cost. Only the selected node's room below UserLevel is checked.
                 Dim listOfNodes As List(Of TreeNode) = Me.GetChildren(TreeView1.SelectedNode)
@@ -381,9 +381,9 @@ Public Class Form1
                 ' overwrite it with their average. So inner nodes end up averaged and only leaves
                 ' keep the raw +1.
                 For Each node In listOfNodes
-                    objTreeView = node
-                    objTreeView.SkillPlusOne()
-                    CalcTree(objTreeView)
+                    objNode = node
+                    objNode.SkillPlusOne()
+                    CalcTree(objNode)
 
                 Next
                 Me.TextBox1.Text = Me.TextBox1.Text - objcost
@@ -394,23 +394,23 @@ Public Class Form1
 
             End If
 
-        ElseIf objTreeView.UserLevel - objTreeView.ActualLevel > 0 And objTreeView.Nodes.Count = 0 Then
+        ElseIf objNode.UserLevel - objNode.ActualLevel > 0 And objNode.Nodes.Count = 0 Then
 
 
-            objTreeView.SkillPlusOne()
+            objNode.SkillPlusOne()
 
             Me.TextBox6.Text = (Me.TextBox6.Text + objcost)
 
-            CalcTree(objTreeView)
+            CalcTree(objNode)
 
-        ElseIf objTreeView.UserLevel - objTreeView.ActualLevel > 0 And objTreeView.Nodes.Count > 0 Then
+        ElseIf objNode.UserLevel - objNode.ActualLevel > 0 And objNode.Nodes.Count > 0 Then
             Dim listOfNodes As List(Of TreeNode) = Me.GetChildren(TreeView1.SelectedNode)
 
 
             For Each node In listOfNodes
-                objTreeView = node
-                objTreeView.SkillPlusOne()
-                CalcTree(objTreeView)
+                objNode = node
+                objNode.SkillPlusOne()
+                CalcTree(objNode)
 
 
             Next
@@ -449,10 +449,10 @@ Public Class Form1
         ' The XP total goes back to 0 even when only one branch of the tree is reset.
         Me.TextBox6.Text = "0"
 
-        Dim objTopNode, objTreeView As VisionNode
+        Dim objTopNode, objNode As VisionNode
 
         objTopNode = Me.TreeView1.TopNode
-        objTreeView = Me.TreeView1.SelectedNode
+        objNode = Me.TreeView1.SelectedNode
 
         If Me.TreeView1.SelectedNode Is Nothing Then
             Exit Sub
@@ -466,20 +466,20 @@ Public Class Form1
 
         ' A leaf is set to 0 and its ancestors are averaged again. For a group, every descendant
         ' is zeroed, and CalcTree then sets the selected node to 0 as the average of zeros.
-        If objTreeView.Nodes.Count = 0 Then
+        If objNode.Nodes.Count = 0 Then
 
-            objTreeView.ResetSkill()
-            CalcTree(objTreeView)
+            objNode.ResetSkill()
+            CalcTree(objNode)
             TreeView1.EndUpdate()
 
-        ElseIf objTreeView.Nodes.Count > 0 Then
+        ElseIf objNode.Nodes.Count > 0 Then
             Dim listOfNodes As List(Of TreeNode) = Me.GetChildren(TreeView1.SelectedNode)
 
 
             For Each node In listOfNodes
-                objTreeView = node
-                objTreeView.ResetSkill()
-                CalcTree(objTreeView)
+                objNode = node
+                objNode.ResetSkill()
+                CalcTree(objNode)
                 TreeView1.EndUpdate()
 
             Next
@@ -593,24 +593,24 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim objtreeview As VisionNode
+        Dim objNode As VisionNode
 
-        objtreeview = Me.TreeView1.SelectedNode
+        objNode = Me.TreeView1.SelectedNode
 
         If Me.TreeView1.GetNodeCount(True) = 0 Then
             Exit Sub
         End If
 
-        If objtreeview Is Nothing Or Me.TextBox3.Text = "" Or Not IsNumeric(Me.TextBox4.Text) Or Not IsNumeric(Me.TextBox5.Text) Then
+        If objNode Is Nothing Or Me.TextBox3.Text = "" Or Not IsNumeric(Me.TextBox4.Text) Or Not IsNumeric(Me.TextBox5.Text) Then
             MessageBox.Show("Select a Skill to edit", "Edit Node", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
 
         ' Each setter redraws the node's Text. Parent levels are not recomputed by this edit.
-        objtreeview.SetSkillName(TextBox3.Text)
-        objtreeview.SetUserLevel(TextBox4.Text)
-        objtreeview.SetActualLevel(TextBox5.Text)
-        objtreeview.SetText()
+        objNode.SetSkillName(TextBox3.Text)
+        objNode.SetUserLevel(TextBox4.Text)
+        objNode.SetActualLevel(TextBox5.Text)
+        objNode.SetText()
         ' The fields are cleared after the edit, so a second click without a new selection shows
         ' the message.
         TextBox3.Text = ""
@@ -767,36 +767,36 @@ Public Class Form1
 
         Dim intlevel As Object
         Dim objcost As Object
-        Dim objTreeView As VisionNode
+        Dim objNode As VisionNode
 
-        objTreeView = Me.TreeView1.SelectedNode
+        objNode = Me.TreeView1.SelectedNode
         ' AfterSelect keeps the cost display and the edit fields in step with the chosen node.
         intlevel = Me.TreeView1.SelectedNode.Level
         Select Case intlevel
             Case 0
-                objcost = 8 + (objTreeView.ActualLevel * 8)
+                objcost = 8 + (objNode.ActualLevel * 8)
             Case 1
-                objcost = 4 + (objTreeView.ActualLevel * 4)
+                objcost = 4 + (objNode.ActualLevel * 4)
             Case 2
-                objcost = 2 + (objTreeView.ActualLevel * 2)
+                objcost = 2 + (objNode.ActualLevel * 2)
             Case Else
-                objcost = 1 + (objTreeView.ActualLevel * 1)
+                objcost = 1 + (objNode.ActualLevel * 1)
         End Select
 
         Me.TextBox2.Text = objcost
 
 
-        Me.TextBox3.Text = objTreeView.SkillName
-        Me.TextBox4.Text = objTreeView.UserLevel
-        Me.TextBox5.Text = objTreeView.ActualLevel
+        Me.TextBox3.Text = objNode.SkillName
+        Me.TextBox4.Text = objNode.UserLevel
+        Me.TextBox5.Text = objNode.ActualLevel
     End Sub
 
     Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
 
-        Dim objTopNode, objTreeView As VisionNode
+        Dim objTopNode, objNode As VisionNode
 
         objTopNode = Me.TreeView1.TopNode
-        objTreeView = Me.TreeView1.SelectedNode
+        objNode = Me.TreeView1.SelectedNode
 
         If Me.TreeView1.SelectedNode Is Nothing Or Not IsNumeric(Me.TextBox4.Text) Or Not IsNumeric(Me.TextBox5.Text) Then
             Exit Sub
@@ -808,26 +808,26 @@ Public Class Form1
 
         TreeView1.Update()
 
-        If objTreeView.Nodes.Count = 0 Then
+        If objNode.Nodes.Count = 0 Then
 
             ' The text boxes are converted to Integer here. Text that is not numeric was turned
             ' away above.
-            objTreeView.SetUserLevel(Me.TextBox4.Text)
-            objTreeView.SetActualLevel(Me.TextBox5.Text)
-            CalcTree(objTreeView)
+            objNode.SetUserLevel(Me.TextBox4.Text)
+            objNode.SetActualLevel(Me.TextBox5.Text)
+            CalcTree(objNode)
             TreeView1.EndUpdate()
 
-        ElseIf objTreeView.Nodes.Count > 0 Then
+        ElseIf objNode.Nodes.Count > 0 Then
             Dim listOfNodes As List(Of TreeNode) = Me.GetChildren(TreeView1.SelectedNode)
             ' The selected node is set first. Each descendant then gets the same values, and the
             ' CalcTree calls make every averaged ancestor in the branch equal to TextBox5's value.
-            objTreeView.SetUserLevel(Me.TextBox4.Text)
-            objTreeView.SetActualLevel(Me.TextBox5.Text)
+            objNode.SetUserLevel(Me.TextBox4.Text)
+            objNode.SetActualLevel(Me.TextBox5.Text)
             For Each node In listOfNodes
-                objTreeView = node
-                objTreeView.SetUserLevel(Me.TextBox4.Text)
-                objTreeView.SetActualLevel(Me.TextBox5.Text)
-                CalcTree(objTreeView)
+                objNode = node
+                objNode.SetUserLevel(Me.TextBox4.Text)
+                objNode.SetActualLevel(Me.TextBox5.Text)
+                CalcTree(objNode)
                 TreeView1.EndUpdate()
             Next
         End If
@@ -839,7 +839,7 @@ Public Class Form1
 
         Dim node As TreeNode
         Dim objcost As Object
-        Dim objTreeView As VisionNode
+        Dim objNode As VisionNode
         Dim objTopNode As VisionNode
         Dim intlevel As Object
         Dim objuserlevel As Integer
@@ -866,7 +866,7 @@ Public Class Form1
         End Select
 
         objTopNode = Me.TreeView1.TopNode
-        objTreeView = Me.TreeView1.SelectedNode
+        objNode = Me.TreeView1.SelectedNode
 
         If Me.TreeView1.GetNodeCount(True) = 0 Then
             MessageBox.Show("There are no skills", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -879,22 +879,22 @@ Public Class Form1
             MessageBox.Show("Unable to use this if allocating points", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
 
-            If objTreeView.UserLevel - objTreeView.ActualLevel > 0 And objTreeView.Nodes.Count = 0 Then
+            If objNode.UserLevel - objNode.ActualLevel > 0 And objNode.Nodes.Count = 0 Then
                 
-                objTreeView.SkillPlusX(objuserlevel)
+                objNode.SkillPlusX(objuserlevel)
                 ' Only a single-step cost is added to the total, even though the skill may jump
                 ' several levels.
                 Me.TextBox6.Text = (Me.TextBox6.Text + objcost)
-                CalcTree(objTreeView)
+                CalcTree(objNode)
 
-            ElseIf objTreeView.UserLevel - objTreeView.ActualLevel > 0 And objTreeView.Nodes.Count > 0 Then
+            ElseIf objNode.UserLevel - objNode.ActualLevel > 0 And objNode.Nodes.Count > 0 Then
                 Dim listOfNodes As List(Of TreeNode) = Me.GetChildren(TreeView1.SelectedNode)
 
 
                 For Each node In listOfNodes
-                    objTreeView = node
-                    objTreeView.SkillPlusX(objuserlevel)
-                    CalcTree(objTreeView)
+                    objNode = node
+                    objNode.SkillPlusX(objuserlevel)
+                    CalcTree(objNode)
 
                 Next
                 Me.TextBox1.ReadOnly = True
@@ -925,7 +925,7 @@ Public Class Form1
 
         Dim node As TreeNode
         Dim objcost As Object
-        Dim objTreeView As VisionNode
+        Dim objNode As VisionNode
         Dim objTopNode As VisionNode
         Dim intlevel As Object
         Dim objuserlevel As Integer
@@ -950,7 +950,7 @@ Public Class Form1
         End Select
 
         objTopNode = Me.TreeView1.TopNode
-        objTreeView = Me.TreeView1.SelectedNode
+        objNode = Me.TreeView1.SelectedNode
 
         If Me.TreeView1.GetNodeCount(True) = 0 Then
             MessageBox.Show("There are no skills", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -963,25 +963,25 @@ Public Class Form1
 
             ' +10 is refused unless the selected node has at least 10 levels of room below
             ' UserLevel.
-            If objTreeView.UserLevel - objTreeView.ActualLevel < 10 Then
+            If objNode.UserLevel - objNode.ActualLevel < 10 Then
                 MessageBox.Show("Unable to add 10", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
 
-            If objTreeView.UserLevel - objTreeView.ActualLevel > 0 And objTreeView.Nodes.Count = 0 Then
+            If objNode.UserLevel - objNode.ActualLevel > 0 And objNode.Nodes.Count = 0 Then
 
-                objTreeView.SkillPlusX(10)
+                objNode.SkillPlusX(10)
                 Me.TextBox6.Text = (Me.TextBox6.Text + objcost)
-                CalcTree(objTreeView)
+                CalcTree(objNode)
 
-            ElseIf objTreeView.UserLevel - objTreeView.ActualLevel > 0 And objTreeView.Nodes.Count > 0 Then
+            ElseIf objNode.UserLevel - objNode.ActualLevel > 0 And objNode.Nodes.Count > 0 Then
                 Dim listOfNodes As List(Of TreeNode) = Me.GetChildren(TreeView1.SelectedNode)
 
 
                 For Each node In listOfNodes
-                    objTreeView = node
-                    objTreeView.SkillPlusX(10)
-                    CalcTree(objTreeView)
+                    objNode = node
+                    objNode.SkillPlusX(10)
+                    CalcTree(objNode)
 
                 Next
                 Me.TextBox1.ReadOnly = True
