@@ -314,7 +314,6 @@ Public Class Form1
         Dim node As TreeNode
         Dim objcost As Object
         Dim objNode As VisionNode
-        Dim objTopNode As VisionNode
         Dim intlevel As Object
         Dim objSelectedNode As VisionNode = Me.TreeView1.SelectedNode
 
@@ -338,7 +337,6 @@ Public Class Form1
                 objcost = 1 + (objSelectedNode.ActualLevel * 1)
         End Select
 
-        objTopNode = Me.TreeView1.TopNode
         objNode = Me.TreeView1.SelectedNode
 
         If Me.TreeView1.GetNodeCount(True) = 0 Then
@@ -449,9 +447,8 @@ Public Class Form1
         ' The XP total goes back to 0 even when only one branch of the tree is reset.
         Me.TextBox6.Text = "0"
 
-        Dim objTopNode, objNode As VisionNode
+        Dim objNode As VisionNode
 
-        objTopNode = Me.TreeView1.TopNode
         objNode = Me.TreeView1.SelectedNode
 
         If Me.TreeView1.SelectedNode Is Nothing Then
@@ -504,7 +501,6 @@ Public Class Form1
         OpenFD.Title = "Open a Character Tree File"
         OpenFD.Filter = "XML Files(*.xml)|*.xml"
         MyDialog = OpenFD.ShowDialog()
-        FileName = OpenFD.FileName
 
         If MyDialog = Windows.Forms.DialogResult.Cancel Then
             MsgBox("Cancel Button Clicked")
@@ -549,7 +545,6 @@ Public Class Form1
         SaveFD.Title = "Save a Character Tree File"
         SaveFD.Filter = "XML Files(*.xml)|*.xml"
         MyDialog = SaveFD.ShowDialog()
-        FileName = OpenFD.FileName
 
         If MyDialog = Windows.Forms.DialogResult.Cancel Then
             MsgBox("Cancel Button Clicked")
@@ -793,9 +788,8 @@ Public Class Form1
 
     Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
 
-        Dim objTopNode, objNode As VisionNode
+        Dim objNode As VisionNode
 
-        objTopNode = Me.TreeView1.TopNode
         objNode = Me.TreeView1.SelectedNode
 
         If Me.TreeView1.SelectedNode Is Nothing Or Not IsNumeric(Me.TextBox4.Text) Or Not IsNumeric(Me.TextBox5.Text) Then
@@ -840,7 +834,6 @@ Public Class Form1
         Dim node As TreeNode
         Dim objcost As Object
         Dim objNode As VisionNode
-        Dim objTopNode As VisionNode
         Dim intlevel As Object
         Dim objuserlevel As Integer
         Dim objSelectedNode As VisionNode = Me.TreeView1.SelectedNode
@@ -865,7 +858,6 @@ Public Class Form1
                 objcost = 1 + (objSelectedNode.ActualLevel * 1)
         End Select
 
-        objTopNode = Me.TreeView1.TopNode
         objNode = Me.TreeView1.SelectedNode
 
         If Me.TreeView1.GetNodeCount(True) = 0 Then
@@ -926,9 +918,7 @@ Public Class Form1
         Dim node As TreeNode
         Dim objcost As Object
         Dim objNode As VisionNode
-        Dim objTopNode As VisionNode
         Dim intlevel As Object
-        Dim objuserlevel As Integer
         Dim objSelectedNode As VisionNode = Me.TreeView1.SelectedNode
 
         If objSelectedNode Is Nothing Then
@@ -936,7 +926,6 @@ Public Class Form1
         End If
 
         intlevel = Me.TreeView1.SelectedNode.Level
-        objuserlevel = (objSelectedNode.UserLevel - objSelectedNode.ActualLevel)
 
         Select Case intlevel
             Case 0
@@ -949,7 +938,6 @@ Public Class Form1
                 objcost = 1 + (objSelectedNode.ActualLevel * 1)
         End Select
 
-        objTopNode = Me.TreeView1.TopNode
         objNode = Me.TreeView1.SelectedNode
 
         If Me.TreeView1.GetNodeCount(True) = 0 Then
