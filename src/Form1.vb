@@ -231,14 +231,14 @@ Public Class Form1
         Dim myNodes As List(Of MyNode)
         Dim treeNodes As List(Of VisionNode)
         Dim inFile As IO.StreamReader
-        Dim outSerializer As XmlSerializer
+        Dim inSerializer As XmlSerializer
         inFile = New IO.StreamReader("c:\TreeNodes.xml")
         myNodes = New List(Of MyNode)
-        outSerializer = New XmlSerializer(myNodes.GetType())
+        inSerializer = New XmlSerializer(myNodes.GetType())
         ' Deserialize returns Object, which is cast to the list here. A file containing a DTD
         ' is refused, and no external resources are resolved.
         Try
-            myNodes = outSerializer.Deserialize(XmlReader.Create(inFile, New XmlReaderSettings() With {.DtdProcessing = DtdProcessing.Prohibit, .XmlResolver = Nothing}))
+            myNodes = inSerializer.Deserialize(XmlReader.Create(inFile, New XmlReaderSettings() With {.DtdProcessing = DtdProcessing.Prohibit, .XmlResolver = Nothing}))
         Catch ex As InvalidOperationException
             MsgBox(ex.Message)
             Exit Sub
@@ -512,14 +512,14 @@ Public Class Form1
             Dim myNodes As List(Of MyNode)
             Dim treeNodes As List(Of VisionNode)
             Dim inFile As IO.StreamReader
-            Dim outSerializer As XmlSerializer
+            Dim inSerializer As XmlSerializer
             ' The tree is cleared only once the file has been read, so a file that is not a skill
             ' tree leaves the tree as it was.
             inFile = New IO.StreamReader(OpenFD.FileName)
             myNodes = New List(Of MyNode)
-            outSerializer = New XmlSerializer(myNodes.GetType())
+            inSerializer = New XmlSerializer(myNodes.GetType())
             Try
-                myNodes = outSerializer.Deserialize(XmlReader.Create(inFile, New XmlReaderSettings() With {.DtdProcessing = DtdProcessing.Prohibit, .XmlResolver = Nothing}))
+                myNodes = inSerializer.Deserialize(XmlReader.Create(inFile, New XmlReaderSettings() With {.DtdProcessing = DtdProcessing.Prohibit, .XmlResolver = Nothing}))
             Catch ex As InvalidOperationException
                 MsgBox(ex.Message)
                 Exit Sub
@@ -835,7 +835,7 @@ Public Class Form1
         Dim objcost As Object
         Dim objNode As VisionNode
         Dim intlevel As Object
-        Dim objuserlevel As Integer
+        Dim intlevelstomax As Integer
         Dim objSelectedNode As VisionNode = Me.TreeView1.SelectedNode
 
         If objSelectedNode Is Nothing Then
@@ -845,7 +845,7 @@ Public Class Form1
         intlevel = Me.TreeView1.SelectedNode.Level
         ' The gap to UserLevel is taken from the selected node before anything changes. The same
         ' amount is then added to every descendant, whatever each one's own level is.
-        objuserlevel = (objSelectedNode.UserLevel - objSelectedNode.ActualLevel)
+        intlevelstomax = (objSelectedNode.UserLevel - objSelectedNode.ActualLevel)
 
         Select Case intlevel
             Case 0
@@ -873,7 +873,7 @@ Public Class Form1
 
             If objNode.UserLevel - objNode.ActualLevel > 0 And objNode.Nodes.Count = 0 Then
                 
-                objNode.SkillPlusX(objuserlevel)
+                objNode.SkillPlusX(intlevelstomax)
                 ' Only a single-step cost is added to the total, even though the skill may jump
                 ' several levels.
                 Me.TextBox6.Text = (Me.TextBox6.Text + objcost)
@@ -885,7 +885,7 @@ Public Class Form1
 
                 For Each node In listOfNodes
                     objNode = node
-                    objNode.SkillPlusX(objuserlevel)
+                    objNode.SkillPlusX(intlevelstomax)
                     CalcTree(objNode)
 
                 Next
