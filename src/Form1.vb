@@ -85,44 +85,44 @@ Public Class Form1
             Return ActualLevel
         End Function
 
-        Function SkillPlusOne()
+        Sub SkillPlusOne()
             ActualLevel = ActualLevel + 1
             Me.Text = SkillName & " - " & UserLevel & " / " & ActualLevel
-        End Function
+        End Sub
 
-        Function SkillPlusX(ByVal levels As Integer)
+        Sub SkillPlusX(ByVal levels As Integer)
             ActualLevel = ActualLevel + levels
             Me.Text = SkillName & " - " & UserLevel & " / " & ActualLevel
-        End Function
+        End Sub
 
-        Function SkillMinusOne()
+        Sub SkillMinusOne()
             ActualLevel = ActualLevel - 1
             Me.Text = SkillName & " - " & UserLevel & " / " & ActualLevel
-        End Function
+        End Sub
 
-        Function SetText()
+        Sub SetText()
             Me.Text = SkillName & " - " & UserLevel & " / " & ActualLevel
-        End Function
+        End Sub
 
-        Function SetActualLevel(ByVal alevel As Integer)
+        Sub SetActualLevel(ByVal alevel As Integer)
             ActualLevel = alevel
             Me.Text = SkillName & " - " & UserLevel & " / " & ActualLevel
-        End Function
+        End Sub
 
-        Function SetSkillName(ByVal skill As String)
+        Sub SetSkillName(ByVal skill As String)
             SkillName = skill
             Me.Text = SkillName & " - " & UserLevel & " / " & ActualLevel
-        End Function
+        End Sub
 
-        Function SetUserLevel(ByVal ulevel As Integer)
+        Sub SetUserLevel(ByVal ulevel As Integer)
             UserLevel = ulevel
             Me.Text = SkillName & " - " & UserLevel & " / " & ActualLevel
-        End Function
+        End Sub
 
-        Function ResetSkill()
+        Sub ResetSkill()
             ActualLevel = 0
             Me.Text = SkillName & " - " & UserLevel & " / " & ActualLevel
-        End Function
+        End Sub
 
         ''' <summary>
         ''' The levels are Integers. Callers that pass strings such as "10" or TextBox text rely on
@@ -192,7 +192,7 @@ Public Class Form1
     ''' recomputed before the grandparent, so each level averages values that are already up to
     ''' date.
     ''' </summary>
-    Public Function CalcTree(ByVal objNode As VisionNode)
+    Public Sub CalcTree(ByVal objNode As VisionNode)
         Dim objtempnode As VisionNode
         Dim intnodevalue As Integer
         ' The loop stops once it reaches a root node, whose Parent is Nothing. A root node on its
@@ -212,7 +212,7 @@ Public Class Form1
             objtempnode.SetActualLevel(intnodevalue)
             objNode = objNode.Parent
         End While
-    End Function
+    End Sub
 
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -624,7 +624,7 @@ Public Class Form1
     ''' Each line finds its parent by index among the nodes already added. Inserting or moving a
     ''' line shifts the indices used by every later line in that branch.
     ''' </summary>
-    Function setskillstree()
+    Sub setskillstree()
 
         Me.TreeView1.Nodes.Add(New VisionNode("Base Level", "10", "0"))
         Me.TreeView1.Nodes(0).Nodes.Add(New VisionNode("Fighting", "10", "0"))
@@ -756,7 +756,7 @@ Public Class Form1
         ' Scrolls the view back to the first root after ExpandAll.
         Me.TreeView1.Nodes(0).EnsureVisible()
 
-    End Function
+    End Sub
 
     Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
 
